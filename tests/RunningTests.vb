@@ -31,9 +31,9 @@ Public Class RunningTests
             iCount = 0
             dStart = TimeValue(Format(Now.AddMinutes(startMinutes), "h:mmtt"))
             dEnd = TimeValue(Format(Now.AddMinutes(endMinutes), "h:mmtt"))
-            main.tmrMain.Interval = 100
+            main.tmrMain.Interval = 20
             main.tmrMain.Enabled = True
-            Pump(150)
+            Pump(200)
             main.tmrMain.Enabled = False
             Dim shown = Application.OpenForms.OfType(Of frmPopUp)().ToList()
             Assert.Equal(popup, shown.Any(Function(f) f.TopMost AndAlso f.Label1.Text = "Go to bed!"))
