@@ -27,7 +27,7 @@ Module LicenceService
             Dim colon As Integer = line.IndexOf(":"c)
             Dim name As String = If(colon > 0, line.Substring(0, colon).Trim().ToLowerInvariant(), "")
             Dim value As String = If(colon > 0, line.Substring(colon + 1).Trim(), "")
-            If name = "soapaction" Then operation = value.Trim(""""c).Substring(value.Trim(""""c).LastIndexOf("/"c) + 1)
+            If name = "soapaction" Then operation = value.Trim(""""c).Split("/"c).Last()
             If name = "content-length" Then length = CInt(value)
             If name = "expect" Then Send(stream, "HTTP/1.1 100 Continue" & vbCrLf & vbCrLf)
             line = reader.ReadLine()
