@@ -221,7 +221,7 @@ Public Class frmMain
             Exit Sub
         End Try
 
-        dStart = dStart.AddMinutes(iTime)
+        dStart = Date.MinValue.Add(dStart.AddMinutes(iTime).TimeOfDay)
 
         MsgBox("Your curfew is extended until " & dStart & "!", MsgBoxStyle.OKOnly + MsgBoxStyle.Information, "You got a reprieve!")
 

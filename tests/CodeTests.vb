@@ -1,11 +1,14 @@
 ' Enter Code (delaying bedtime) and the key form.
 Public Class CodeTests
-    <Fact>
-    Sub CodeDelaysBedtimeByItsMinutes()
-        Using main As frmMain = MainWindow("Reg_Sz", "10:00PM", "7:00AM")
+    ' The code "QWERTYAZFXCA" is 45 minutes; past midnight bedtime stays a time of day.
+    <Theory>
+    <InlineData("10:00PM", "10:45PM")>
+    <InlineData("11:30PM", "12:15AM")>
+    Sub CodeDelaysBedtimeByItsMinutes(ByVal start As String, ByVal delayed As String)
+        Using main As frmMain = MainWindow("Reg_Sz", start, "7:00AM")
             main.txtDelayCode.Text = "QWERTYAZFXCA"
             Dim said = Answer(Sub() main.btnCode.PerformClick())
-            Assert.Equal(TimeValue("10:45PM"), dStart)
+            Assert.Equal(TimeValue(delayed), dStart)
             Assert.StartsWith("Your curfew is extended until ", said.Single())
         End Using
     End Sub
