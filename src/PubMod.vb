@@ -60,7 +60,7 @@ Module PubMod
     End Sub
 
     Public Function ChangePhone(ByVal sPhone As String) As String
-        ' Asc fails on an empty string when Mid reads past the end; this lets the loop carry on.
+        ' Lets the loop below carry on past an error in Asc or Mid.
         On Error Resume Next
         Dim ssPhone As String
         Dim iLen, iCount As Integer
@@ -73,7 +73,8 @@ Module PubMod
         sPhone = Replace(sPhone, "(", "")
         sPhone = Replace(sPhone, ")", "")
         sPhone = Replace(sPhone, "-", "")
-        For iCount = 1 To iLen
+        iLen = sPhone.Length
+        For iCount = iLen To 1 Step -1
 
             If Asc(Mid(sPhone, iCount, 1)) > 57 Or Asc(Mid(sPhone, iCount, 1)) < 48 Then
                 sPhone = Mid(sPhone, 1, iCount - 1) & Mid(sPhone, iCount + 1, iLen - iCount) & " "
@@ -137,6 +138,7 @@ Module PubMod
             If (Not (rkTest1) Is Nothing) Then
                 ' A missing key skips this branch and the function returns Nothing, not empty.
                 Dim retval As String = CType(rkTest1.GetValue(ValueName, ""), String)
+                rkTest1.Close()
                 Return retval
             End If
         Catch ex As Exception
@@ -154,6 +156,7 @@ Module PubMod
                 rkTest2 = Registry.LocalMachine.CreateSubKey(KeyPath)
             End If
             rkTest2.SetValue(ValueName, ValueData)
+            rkTest2.Close()
 
         Catch ex As Exception
             ' The cause is discarded, and ReadLicense does not catch this, so it reaches
@@ -167,6 +170,7 @@ Module PubMod
         Try
             Dim rkTest3 As RegistryKey = Registry.LocalMachine.OpenSubKey(KeyPath, True)
             rkTest3.DeleteValue(ValueName)
+            rkTest3.Close()
         Catch ex As Exception
         End Try
     End Sub
