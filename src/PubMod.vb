@@ -1,5 +1,5 @@
 Imports System.Runtime.InteropServices
-Imports System.management
+Imports System.Management
 Imports Microsoft.Win32
 
 
@@ -12,7 +12,7 @@ Module PubMod
     Declare Auto Function PlaySound Lib "winmm.dll" (ByVal lpszSoundName As String, ByVal hModule As Integer, ByVal dwFlags As Integer) As Integer
 
     Public Function OpenURL(ByVal URL As String) As Long
-        Dim p As Process = Process.Start("IExplore", URL)
+        Process.Start("IExplore", URL)
     End Function
     Public Function WriteLicense(ByVal sQTY As String) As Boolean
         Dim iWindir As Integer
@@ -134,11 +134,11 @@ Module PubMod
 
     Public Function GetFromRegistry(ByVal KeyPath As String, ByVal ValueName As String) As String
         Try
-            Dim rkTest1 As RegistryKey = Registry.LocalMachine.OpenSubKey(KeyPath, False)
-            If (Not (rkTest1) Is Nothing) Then
+            Dim rkKey As RegistryKey = Registry.LocalMachine.OpenSubKey(KeyPath, False)
+            If Not rkKey Is Nothing Then
                 ' A missing key skips this branch and the function returns Nothing, not empty.
-                Dim retval As String = CType(rkTest1.GetValue(ValueName, ""), String)
-                rkTest1.Close()
+                Dim retval As String = CType(rkKey.GetValue(ValueName, ""), String)
+                rkKey.Close()
                 Return retval
             End If
         Catch ex As Exception
@@ -151,12 +151,12 @@ Module PubMod
 
     Public Sub SaveToRegistry(ByVal KeyPath As String, ByVal ValueName As String, ByVal ValueData As Object)
         Try
-            Dim rkTest2 As RegistryKey = Registry.LocalMachine.OpenSubKey(KeyPath, True)
-            If (rkTest2 Is Nothing) Then
-                rkTest2 = Registry.LocalMachine.CreateSubKey(KeyPath)
+            Dim rkKey As RegistryKey = Registry.LocalMachine.OpenSubKey(KeyPath, True)
+            If rkKey Is Nothing Then
+                rkKey = Registry.LocalMachine.CreateSubKey(KeyPath)
             End If
-            rkTest2.SetValue(ValueName, ValueData)
-            rkTest2.Close()
+            rkKey.SetValue(ValueName, ValueData)
+            rkKey.Close()
 
         Catch ex As Exception
             ' The cause is discarded, and ReadLicense does not catch this, so it reaches
@@ -168,9 +168,9 @@ Module PubMod
 
     Public Sub DeleteFromRegistry(ByVal KeyPath As String, ByVal ValueName As String)
         Try
-            Dim rkTest3 As RegistryKey = Registry.LocalMachine.OpenSubKey(KeyPath, True)
-            rkTest3.DeleteValue(ValueName)
-            rkTest3.Close()
+            Dim rkKey As RegistryKey = Registry.LocalMachine.OpenSubKey(KeyPath, True)
+            rkKey.DeleteValue(ValueName)
+            rkKey.Close()
         Catch ex As Exception
         End Try
     End Sub
