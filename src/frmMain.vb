@@ -66,7 +66,7 @@ Public Class frmMain
             End Try
         End If
 
-        tmrMain.Interval = 30000 'Appears to be about 30 seconds
+        tmrMain.Interval = 30000 '30 seconds
         tmrMain.Enabled = True
     End Sub
 
@@ -106,7 +106,7 @@ Public Class frmMain
         SaveToRegistry(sRegPath, "Start", sStart)
         SaveToRegistry(sRegPath, "End", sEnd)
 
-        tmrMain.Interval = 30000 'Appears to be about 30 seconds
+        tmrMain.Interval = 30000 '30 seconds
         tmrMain.Enabled = True
         Me.Visible = False
         Me.WindowState = FormWindowState.Minimized
@@ -194,9 +194,6 @@ Public Class frmMain
     Private Sub btnCode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCode.Click
 
         'Reverses each possible code letter to develop the number to wait by
-        Dim lRand As New Random()
-        Dim low As Integer = 65
-        Dim high As Integer = 90
 
         If txtDelayCode.Text.Length = 0 Then
             MsgBox("There is no code to decypt!", MsgBoxStyle.OKOnly + MsgBoxStyle.Critical, "User error!")
@@ -210,10 +207,10 @@ Public Class frmMain
 
         Dim iTime As Integer
         'Works out what time to extend the code to
-        Dim sTime As String = GetChar((Mid(txtDelayCode.Text, 7, 1))) & _
-            GetChar((Mid(txtDelayCode.Text, 12, 1))) & _
-            GetChar((Mid(txtDelayCode.Text, 3, 1))) & _
-            GetChar((Mid(txtDelayCode.Text, 9, 1)))
+        Dim sTime As String = CodeDigit(Mid(txtDelayCode.Text, 7, 1)) & _
+            CodeDigit(Mid(txtDelayCode.Text, 12, 1)) & _
+            CodeDigit(Mid(txtDelayCode.Text, 3, 1)) & _
+            CodeDigit(Mid(txtDelayCode.Text, 9, 1))
         Try
             iTime = Val(sTime)
         Catch err As Exception
@@ -227,9 +224,8 @@ Public Class frmMain
 
     End Sub
 
-    Private Function GetChar(ByVal s As String) As String
-        Dim sAsc As String = (Asc(s) - 65)
-        Return sAsc
+    Private Function CodeDigit(ByVal s As String) As String
+        Return Asc(s) - 65
     End Function
 
     Private Sub mnuRunStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRunStart.Click
